@@ -10,9 +10,9 @@ namespace StudentRegister {
         
         private bool _load;
         
-        private BusinessObject.Objects.Cursos.BLLCurso _objc;
+        private BusinessLogicLayer.BLL.Cursos.BLLCurso _objc;
         
-        private BusinessObject.Objects.Estudantes.BLLEstudantes _objs;
+        private BusinessLogicLayer.BLL.Estudantes.BLLEstudantes _objs;
         
         private System.Data.DataSet _dset;
         

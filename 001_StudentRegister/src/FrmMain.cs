@@ -1,5 +1,5 @@
-using BusinessObject.Objects.Cursos;
-using BusinessObject.Objects.Estudantes;
+using BusinessLogicLayer.BLL.Cursos;
+using BusinessLogicLayer.BLL.Estudantes;
 using Microsoft.VisualBasic.CompilerServices;
 using StudentRegister.My;
 using System;
@@ -33,8 +33,8 @@ namespace StudentRegister
             {
                 _objc = new BLLCurso();
                 var cb = CboCourse;
-                cb.ValueMember = "CID";
-                cb.DisplayMember = "CourseName";
+                cb.ValueMember = "cursoID";
+                cb.DisplayMember = "cursoNome";
                 cb.DataSource = _objc.TodosCursos().Tables[0];
                 if (cb.DataSource != null)
                     cb.SelectedIndex = 0;
@@ -133,24 +133,24 @@ namespace StudentRegister
             {
                 _retvalue = false;
                 _objs = new BLLEstudantes();
-                _objs.StudentName = TxtName.Text.Trim();
-                _objs.StudentAddress = TxtAddress.Text.Trim();
-                _objs.MobileNo = TxtMobile.Text.Trim();
+                _objs.EstudanteNome = TxtName.Text.Trim();
+                _objs.EstudanteEndereco = TxtAddress.Text.Trim();
+                _objs.Telefone = TxtMobile.Text.Trim();
                 if (TxtAge.Text.Trim().Length == 0)
-                    _objs.Age = 0;
+                    _objs.Idade = 0;
                 else
-                    _objs.Age = Convert.ToInt32(TxtAge.Text.Trim());
-                _objs.CourseID = _courseid;
-                _objs.IsPaid = ChkPaid.Checked;
+                    _objs.Idade = Convert.ToInt32(TxtAge.Text.Trim());
+                _objs.CursoID = _courseid;
+                _objs.EstaPago = ChkPaid.Checked;
 
                 if (_create)
                 {
-                    _objs.StudentID = NextStudentID();
+                    _objs.EstudanteID = NextStudentID();
                     _retvalue = _objs.CriaNovoEstudante();
                 }
                 else
                 {
-                    _objs.StudentID = TxtStudentID.Text.Trim();
+                    _objs.EstudanteID = TxtStudentID.Text.Trim();
                     _retvalue = _objs.AtualizaEstudante();
                 }
 
@@ -240,7 +240,7 @@ namespace StudentRegister
         // ''' </summary>
         private void BtnViewAll_Click(object sender, System.EventArgs e)
         {
-            MyProject.Forms.FrmStudents.ShowDialog();
+            MyProject.Forms.FrmEstudantes.ShowDialog();
         }
 
         // ''' <summary>
@@ -263,15 +263,15 @@ namespace StudentRegister
                     MessageBox.Show("Record(s) Not Found.", Text, MessageBoxButtons.OK, MessageBoxIcon.Information);
                 else
                 {
-                    TxtStudentID.Text = _drow["StudentID"].ToString();
-                    TxtName.Text =  _drow["SName"].ToString();
-                    TxtAddress.Text = _drow["SAddress"].ToString();
-                    TxtMobile.Text = _drow["SMobile"].ToString();
-                    if ((_drow["SAge"].ToString().Trim()) != "0")
-                        TxtAge.Text =  _drow["SAge"].ToString();
-                    CboCourse.SelectedValue = Convert.ToInt32(_drow["CID"]);
-                    TxtFees.Text = Convert.ToDouble(_drow["CFees"]).ToString("0.00");
-                    ChkPaid.Checked = Convert.ToBoolean(_drow["SPaid"]);
+                    TxtStudentID.Text = _drow["EstudanteID"].ToString();
+                    TxtName.Text =  _drow["estudanteNome"].ToString();
+                    TxtAddress.Text = _drow["estudanteEndereco"].ToString();
+                    TxtMobile.Text = _drow["estudanteTelefone"].ToString();
+                    if ((_drow["estudanteIdade"].ToString().Trim()) != "0")
+                        TxtAge.Text =  _drow["estudanteIdade"].ToString();
+                    CboCourse.SelectedValue = Convert.ToInt32(_drow["cursoID"]);
+                    TxtFees.Text = Convert.ToDouble(_drow["cursoPreco"]).ToString("0.00");
+                    ChkPaid.Checked = Convert.ToBoolean(_drow["estudantePago"]);
                     TxtName.Focus();
                 }
             }

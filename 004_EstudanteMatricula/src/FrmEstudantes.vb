@@ -5,6 +5,20 @@ Imports BusinessLogicLayer.BLL.Estudantes
 Public Class FrmEstudantes
 
     Private _objs As BLLEstudantes = Nothing
+    Private _procurarHabilitado As Boolean = False
+
+    ' FrmMain's Procurar box, reached at run time: FrmMain's part references this one.
+    Private ReadOnly Property txtProcurar() As Control
+        Get
+            Return Application.OpenForms("FrmMain").Controls("TxtSearch")
+        End Get
+    End Property
+
+    ' Mono disables the other open forms before the dialog loads, so the box's state is taken first.
+    Public Shadows Function ShowDialog() As DialogResult
+        _procurarHabilitado = txtProcurar.Enabled
+        Return MyBase.ShowDialog()
+    End Function
 
     Private Sub FrmStudents_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Cursor = Cursors.WaitCursor
@@ -48,9 +62,9 @@ Public Class FrmEstudantes
 
     Private Sub GridViewEstudantes_CellMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles GridViewEstudantes.CellMouseDoubleClick
         ' While txtProcurar is disabled, a double-click does nothing and the dialog stays open.
-        If FrmMain.txtProcurar.Enabled Then            '   Se habilitado então o campo está esperando receber informação
-            FrmMain.txtProcurar.Text = GridViewEstudantes.Rows(e.RowIndex).Cells(0).Value.ToString
-            FrmMain.txtProcurar.Refresh()
+        If _procurarHabilitado Then            '   Se habilitado então o campo está esperando receber informação
+            txtProcurar.Text = GridViewEstudantes.Rows(e.RowIndex).Cells(0).Value.ToString
+            txtProcurar.Refresh()
             Me.Close()
         End If
     End Sub
