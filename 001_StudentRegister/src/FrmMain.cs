@@ -191,7 +191,7 @@ namespace StudentRegister
             {
                 _retvalue = false;
                 _objs = new BLLEstudantes();
-                _retvalue = _objs.ExcluiEstudante(TxtSearch.Text.Trim());
+                _retvalue = _objs.ExcluiEstudante(TxtStudentID.Text.Trim());
                 if (_retvalue)
                 {
                     MessageBox.Show("Student data deleted sucessfully.", Text, MessageBoxButtons.OK, MessageBoxIcon.Information);
@@ -269,6 +269,8 @@ namespace StudentRegister
                     TxtMobile.Text = _drow["estudanteTelefone"].ToString();
                     if ((_drow["estudanteIdade"].ToString().Trim()) != "0")
                         TxtAge.Text =  _drow["estudanteIdade"].ToString();
+                    else
+                        TxtAge.ResetText();
                     CboCourse.SelectedValue = Convert.ToInt32(_drow["cursoID"]);
                     TxtFees.Text = Convert.ToDouble(_drow["cursoPreco"]).ToString("0.00");
                     ChkPaid.Checked = Convert.ToBoolean(_drow["estudantePago"]);

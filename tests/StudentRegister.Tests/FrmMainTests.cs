@@ -12,7 +12,7 @@ namespace StudentRegister.Tests
 {
     // ''' <summary>
     // ''' FrmMain over a database of its own, made from the shipped script in a new working folder,
-    // ''' on the paths that open no MessageBox.
+    // ''' where a MessageBox that a click opens is closed by CliqueComMensagem.
     // ''' </summary>
     public class FrmMainTests : IDisposable
     {
@@ -46,10 +46,20 @@ namespace StudentRegister.Tests
             return (T)_frm.Controls.Find(nome, true)[0];
         }
 
-        private void CriaEstudante(string id)
+        private void CriaEstudante(string id, int idade = 21)
         {
-            var estudante = new BLLEstudantes { EstudanteID = id, CursoID = 3, EstudanteNome = "Maria Silva", EstudanteEndereco = "Rua A 10", Telefone = "0123456789", Idade = 21, EstaPago = true };
+            var estudante = new BLLEstudantes { EstudanteID = id, CursoID = 3, EstudanteNome = "Maria Silva", EstudanteEndereco = "Rua A 10", Telefone = "0123456789", Idade = idade, EstaPago = true };
             Assert.True(estudante.CriaNovoEstudante());
+        }
+
+        // Clicks a button whose handler ends in a MessageBox, and closes that MessageBox.
+        private void CliqueComMensagem(string botao)
+        {
+            var fecha = new Timer { Interval = 200 };
+            fecha.Tick += (s, e) => { foreach (Form f in Application.OpenForms) if (f != _frm) { fecha.Stop(); f.Close(); break; } };
+            fecha.Start();
+            Controle<Button>(botao).PerformClick();
+            fecha.Dispose();
         }
 
         [Fact]
@@ -90,11 +100,31 @@ namespace StudentRegister.Tests
             Assert.Equal("850.50", Controle<TextBox>("TxtFees").Text);
             Assert.True(Controle<CheckBox>("ChkPaid").Checked);
 
+            CriaEstudante("S0002", 0);
+            Controle<TextBox>("TxtSearch").Text = "S0002";
+            Controle<Button>("BtnSearch").PerformClick();
+            Assert.Equal("", Controle<TextBox>("TxtAge").Text);
+
             Controle<Button>("BtnReset").PerformClick();
             Assert.Equal("", Controle<TextBox>("TxtName").Text);
             Assert.Equal(0, Controle<ComboBox>("CboCourse").SelectedIndex);
             Assert.False(Controle<CheckBox>("ChkPaid").Checked);
             Assert.False(Controle<Button>("BtnSave").Enabled);
+        }
+
+        [Fact]
+        public void DeleteRemovesTheStudentOnScreen()
+        {
+            CriaEstudante("S0001");
+            CriaEstudante("S0002");
+            _frm.Show();
+            Controle<Button>("BtnEdit").PerformClick();
+            Controle<TextBox>("TxtSearch").Text = "S0001";
+            Controle<Button>("BtnSearch").PerformClick();
+            Controle<TextBox>("TxtSearch").Text = "S0002";
+            CliqueComMensagem("BtnDelete");
+            Assert.Null(new BLLEstudantes().GetEstudante("S0001"));
+            Assert.NotNull(new BLLEstudantes().GetEstudante("S0002"));
         }
     }
 }

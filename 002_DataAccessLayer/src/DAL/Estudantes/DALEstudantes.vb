@@ -60,6 +60,11 @@ Namespace DataAccessLayer.DAL.Estudantes
                     If ID >= 1000 And ID <= 9999 Then
                         Me._idvalor = "S" + ID.ToString
                     End If
+                    ' Past S9999 the five-character code has no room left: fail rather than hand back the
+                    ' highest code, which is already taken.
+                    If ID > 9999 Then
+                        Throw New OverflowException("No student ID left after S9999.")
+                    End If
                 End If
 
 
@@ -111,7 +116,9 @@ Namespace DataAccessLayer.DAL.Estudantes
                 Me._retvalor = True
 
             Catch ex As Exception
-                Me._transacao.Rollback()
+                If Not (Me._transacao Is Nothing) Then
+                    Me._transacao.Rollback()
+                End If
                 Throw ex
             Finally
                 Me.liberaTodosObjetos()
@@ -156,7 +163,9 @@ Namespace DataAccessLayer.DAL.Estudantes
                 Me._retvalor = True
 
             Catch ex As Exception
-                Me._transacao.Rollback()
+                If Not (Me._transacao Is Nothing) Then
+                    Me._transacao.Rollback()
+                End If
                 Throw ex
             Finally
                 Me.liberaTodosObjetos()
@@ -194,7 +203,9 @@ Namespace DataAccessLayer.DAL.Estudantes
                 Me._retvalor = True
 
             Catch ex As Exception
-                Me._transacao.Rollback()
+                If Not (Me._transacao Is Nothing) Then
+                    Me._transacao.Rollback()
+                End If
                 Throw ex
             Finally
                 Me.liberaTodosObjetos()

@@ -64,6 +64,9 @@ namespace DataAccessLayer.Data.Estudantes {
 					if (proximo >= 1000 && proximo <= 9999) {
 						_idvalue = "S" + proximo.ToString();
 					}
+					if (proximo > 9999) {
+						throw new OverflowException("No student ID left after S9999.");
+					}
 				}
 			}
 			catch (Exception) {
