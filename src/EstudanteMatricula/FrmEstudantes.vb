@@ -20,7 +20,7 @@ Public Class FrmEstudantes
         Return MyBase.ShowDialog()
     End Function
 
-    Private Sub FrmStudents_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmEstudantes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Cursor = Cursors.WaitCursor
 
         Try
