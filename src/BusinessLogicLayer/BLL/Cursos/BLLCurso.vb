@@ -6,7 +6,7 @@ Namespace Cursos
 ''' call.
 ''' </summary>
 Public Class BLLCurso
-#Region "Inicio/Finaliza inst√¢ncias"
+#Region "Inicio/Finaliza instâncias"
 	Private _obj As DataAccessLayer.DAL.Curso.DALCurso = Nothing
     Private _dset As DataSet = Nothing
 #End Region

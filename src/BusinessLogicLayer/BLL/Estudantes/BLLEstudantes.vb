@@ -7,13 +7,13 @@ Namespace Estudantes
 ''' AtualizaEstudante send whatever the properties hold at call time.
 ''' </summary>
 Public Class BLLEstudantes
-#Region "Inicio/Finaliza inst√¢ncias"
+#Region "Inicio/Finaliza instâncias"
     Private _obj As DataAccessLayer.DAL.Estudantes.DALEstudantes = Nothing
     Private _retvalor As Boolean = False
     Private _dset As DataSet = Nothing
     Private _dlinha As DataRow = Nothing
 #End Region
-#Region "Declara√ß√£o de vari√°veis"
+#Region "Declaração de variáveis"
   Private _idvalor As Object = Nothing
   Private _estudanteid As String
   Private _cursoid As Int32
