@@ -32,12 +32,11 @@ namespace StudentRegister
             try
             {
                 _objc = new BLLCurso();
-                var cb = CboCourse;
-                cb.ValueMember = "cursoID";
-                cb.DisplayMember = "cursoNome";
-                cb.DataSource = _objc.TodosCursos().Tables[0];
-                if (cb.DataSource != null)
-                    cb.SelectedIndex = 0;
+                CboCourse.ValueMember = "cursoID";
+                CboCourse.DisplayMember = "cursoNome";
+                CboCourse.DataSource = _objc.TodosCursos().Tables[0];
+                if (CboCourse.DataSource != null)
+                    CboCourse.SelectedIndex = 0;
             }
             catch (Exception ex)
             {
@@ -71,7 +70,7 @@ namespace StudentRegister
             
             try
             {
-                TxtStudentID.Text = NextStudentID().ToString();
+                TxtStudentID.Text = NextStudentID();
             }
             catch (Exception ex)
             {
@@ -104,7 +103,7 @@ namespace StudentRegister
         // ''' </summary>
         private void BtnSave_Click(object sender, System.EventArgs e)
         {
-            if (_create | _edit)
+            if (_create || _edit)
             {
                 if (TxtStudentID.Text.Trim().Length == 0)
                 {
@@ -378,26 +377,22 @@ namespace StudentRegister
         // ''' </summary>
         private void clearFormControls()
         {
-            System.Windows.Forms.Control ctrl = null;
             double fees = Convert.ToDouble(TxtFees.Text);
 
-            foreach (System.Windows.Forms.Control ctrl_loopVariable in this.Controls)
+            foreach (System.Windows.Forms.Control ctrl in this.Controls)
             {
-                ctrl = ctrl_loopVariable;
                 if (ctrl is System.Windows.Forms.TextBox)
                     ctrl.ResetText();
             }
 
-            foreach (System.Windows.Forms.Control ctrl_loopVariable in this.GroupPersonalInformations.Controls)
+            foreach (System.Windows.Forms.Control ctrl in this.GroupPersonalInformations.Controls)
             {
-                ctrl = ctrl_loopVariable;
                 if (ctrl is System.Windows.Forms.TextBox)
                     ctrl.ResetText();
             }
 
-            foreach (System.Windows.Forms.Control ctrl_loopVariable in this.GroupCourseDetails.Controls)
+            foreach (System.Windows.Forms.Control ctrl in this.GroupCourseDetails.Controls)
             {
-                ctrl = ctrl_loopVariable;
                 if (ctrl is System.Windows.Forms.TextBox)
                     ctrl.ResetText();
             }
@@ -410,9 +405,7 @@ namespace StudentRegister
         // ''' </summary>
         private bool checkSpecialValues(string value, string pattern)
         {
-            bool isValid = false;
-            isValid = Regex.IsMatch(value, pattern);
-            return isValid;
+            return Regex.IsMatch(value, pattern);
         }
 
         // ''' <summary>
@@ -421,12 +414,9 @@ namespace StudentRegister
         private string NextStudentID()
         {
             Cursor = Cursors.WaitCursor;
-            object sid;
-            var objs = new BLLEstudantes();
-            sid = objs.ProximoEstudanteID().ToString();
-            objs = null;
+            string sid = new BLLEstudantes().ProximoEstudanteID();
             Cursor = Cursors.Default;
-            return sid.ToString();
+            return sid;
         }
         #endregion
     }
