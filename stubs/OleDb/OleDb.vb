@@ -80,7 +80,7 @@ Namespace System.Data.OleDb
         Inherits DbDataAdapter
 
         Public Sub New(ByVal selectCommand As OleDbCommand)
-            CType(Me, IDbDataAdapter).SelectCommand = selectCommand
+            Me.SelectCommand = selectCommand
         End Sub
 
         ' SQLite reads INTEGER columns as Int64, where Jet gives a Long Integer column as Int32: the
